@@ -102,7 +102,7 @@ Partial Public Class PP_UserProfile
 
     Private Sub FillPolicy(Optional inscode As String = "")
         Dim userBll As PortalUserBLL = New PortalUserBLL()
-        Dim dt As DataTable = userBll.GetPolicy("")
+        Dim dt As DataTable = userBll.GetPolicy(inscode)
         If dt.Rows.Count > 0 Then
             ddlnetwork.DataSource = dt
             ddlnetwork.DataTextField = "PPC_DESC"

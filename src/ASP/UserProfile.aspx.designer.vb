@@ -10,6 +10,7 @@ Namespace ASP
     <CompilerGlobalScope()>
     Public Class pp_userprofile_aspx
         Inherits Global.PP_UserProfile
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object

@@ -1,0 +1,42 @@
+Imports System.Configuration
+Imports Npgsql
+
+Namespace Cylaza.Mediware.CAS.Core
+
+    ''' <summary>The portal database (PostgreSQL, connection string "PortalDb" in Web.config). Values go in as parameters @p0, @p1, ...</summary>
+    Friend Module DataAccess
+
+        Friend Function OpenCommand(ByVal sql As String, ByVal values As Object()) As NpgsqlCommand
+            Dim connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("PortalDb").ConnectionString)
+            connection.Open()
+            Dim command As New NpgsqlCommand(sql, connection)
+            For i As Integer = 0 To values.Length - 1
+                command.Parameters.AddWithValue("p" & i, If(values(i), DBNull.Value))
+            Next
+            Return command
+        End Function
+
+        Friend Function GetTable(ByVal command As NpgsqlCommand) As DataTable
+            Using command.Connection
+                Dim table As New DataTable()
+                Using reader As NpgsqlDataReader = command.ExecuteReader()
+                    table.Load(reader)
+                End Using
+                Return table
+            End Using
+        End Function
+
+        Friend Function GetTable(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
+            Return GetTable(OpenCommand(sql, values))
+        End Function
+
+        Friend Function Execute(ByVal sql As String, ByVal ParamArray values As Object()) As Integer
+            Dim command As NpgsqlCommand = OpenCommand(sql, values)
+            Using command.Connection
+                Return command.ExecuteNonQuery()
+            End Using
+        End Function
+
+    End Module
+
+End Namespace
