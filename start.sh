@@ -2,13 +2,13 @@
 # Starts the patient profile page: builds it, starts PostgreSQL (creating and loading the database when missing),
 # the SMS gateway stand-in, fastcgi-mono-server4 and nginx on 127.0.0.1, and prints the sign-in URL.
 #   bash start.sh        start (FRESH_DB=1: drop and reload the database first)
-#   bash start.sh stop   stop all that it started (PostgreSQL stays up)
+#   bash start.sh stop   stop all that it started
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
 run=/tmp/userprofile
 site=http://127.0.0.1:8090
 
-stop() {
+stop_services() {
     for name in nginx fastcgi sms; do
         if [ -f "$run/$name.pid" ]; then
             kill "$(cat "$run/$name.pid")" 2>/dev/null || true
@@ -17,8 +17,16 @@ stop() {
     done
 }
 
+stop() {
+    stop_services
+    if [ -f "$run/postgresql.started" ]; then
+        pg_ctlcluster "$(cat "$run/postgresql.started")" main stop
+        rm -f "$run/postgresql.started"
+    fi
+}
+
 if [ "${1:-}" = stop ]; then stop; exit 0; fi
-stop
+stop_services
 mkdir -p "$run/mail"
 
 echo "== build"
@@ -28,7 +36,10 @@ dotnet build "$here/stubs/SmsGateway/SmsGateway.vbproj" -nologo -v q -o "$run/sm
 echo "== PostgreSQL"
 version=$(ls /usr/lib/postgresql | sort -V | tail -n 1)
 pg_lsclusters -h | grep -q "^$version main" || pg_createcluster "$version" main >/dev/null
-pg_ctlcluster "$version" main start 2>/dev/null || true
+if ! pg_lsclusters -h | grep -q "^$version main .* online"; then
+    pg_ctlcluster "$version" main start
+    echo "$version" > "$run/postgresql.started"
+fi
 as_postgres() { runuser -u postgres -- psql -X -q -tA "$@"; }
 if [ -z "$(as_postgres -c "SELECT 1 FROM pg_roles WHERE rolname = 'userprofile'")" ]; then
     as_postgres -c "CREATE ROLE userprofile LOGIN PASSWORD 'userprofile'"

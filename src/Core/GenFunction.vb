@@ -50,7 +50,10 @@ Namespace Cylaza.Mediware.CAS.Core
                     mail.IsBodyHtml = True
                     If cc <> "" Then mail.CC.Add(cc)
                     If bcc <> "" Then mail.Bcc.Add(bcc)
-                    Using client As New SmtpClient()
+                    Using client As New SmtpClient() With {.DeliveryMethod = smtp.DeliveryMethod}
+                        If smtp.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
+                            client.PickupDirectoryLocation = smtp.SpecifiedPickupDirectory.PickupDirectoryLocation
+                        End If
                         client.Send(mail)
                     End Using
                 End Using
