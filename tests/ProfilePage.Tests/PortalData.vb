@@ -27,6 +27,14 @@ Public Module PortalData
         Return code
     End Function
 
+    ''' <summary>A new hospital, coded after HO1, with its portal settings (payment, insurance, OTP: Y or N) and SMS URL; returns its code.</summary>
+    Public Function NewHospital(payment As String, insurance As String, otp As String, smsUrl As String) As String
+        Dim code As String = "Z" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Scalar("INSERT INTO hospital VALUES (@p0, 'Other Hospital'); INSERT INTO portal_settings VALUES (@p0, 'N', @p1, @p2, @p3); " &
+               "INSERT INTO hospital_param VALUES (@p0, 'SMS GATEWAY URL', @p4)", code, payment, insurance, otp, smsUrl)
+        Return code
+    End Function
+
     Public Function Field(user As String, column As String) As String
         Dim value As Object = Scalar($"SELECT {column}::text FROM portal_user WHERE pun_code = @p0", user)
         Return If(TypeOf value Is String, CStr(value), Nothing)

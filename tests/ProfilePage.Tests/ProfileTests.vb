@@ -30,8 +30,7 @@ Public Class ProfileTests
 
     <Fact>
     Public Sub SettingsTurnedOffHideBalanceInsuranceAndVerification()
-        Dim ho As String = "Z" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Scalar("INSERT INTO hospital VALUES (@p0, 'Other Hospital'); INSERT INTO portal_settings VALUES (@p0, 'N', 'N', 'N', 'N')", ho)
+        Dim ho As String = NewHospital("N", "N", "N", "http://127.0.0.1:8092/sms")
 
         Dim page As New PageClient(NewUser(), ho)
 

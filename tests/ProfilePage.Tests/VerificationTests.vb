@@ -66,9 +66,7 @@ Public Class VerificationTests
 
     <Fact>
     Public Sub WithTheGatewayDownVerifyStillOpensTheBoxAndLogsTheFailure()
-        Dim ho As String = "Z" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Scalar("INSERT INTO hospital VALUES (@p0, 'Other Hospital'); INSERT INTO portal_settings VALUES (@p0, 'N', 'N', 'N', 'Y'); " &
-               "INSERT INTO hospital_param VALUES (@p0, 'SMS GATEWAY URL', 'http://127.0.0.1:9/sms')", ho)
+        Dim ho As String = NewHospital("N", "N", "Y", "http://127.0.0.1:9/sms")
         Dim user As String = NewUser()
         Dim page As New PageClient(user, ho)
 
