@@ -1,4 +1,5 @@
 Imports System.Configuration
+Imports Cylaza.Mediware.CAS.Domain
 Imports Npgsql
 
 Namespace Cylaza.Mediware.CAS.Core
@@ -28,6 +29,14 @@ Namespace Cylaza.Mediware.CAS.Core
 
         Friend Function GetTable(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
             Return GetTable(OpenCommand(sql, values))
+        End Function
+
+        ''' <summary>The rows of the select that meet the criteria, ordered by one of its fields.</summary>
+        Friend Function Retrieve(ByVal selectSql As String, ByVal criteria As Criteria, ByVal orderBy As String) As DataTable
+            Dim command As NpgsqlCommand = OpenCommand("", New Object() {})
+            command.CommandText = "SELECT * FROM (" & selectSql & ") t" & criteria.ToWhereClause(command) &
+                                  " ORDER BY """ & orderBy.Replace("""", """""") & """"
+            Return GetTable(command)
         End Function
 
         Friend Function Execute(ByVal sql As String, ByVal ParamArray values As Object()) As Integer

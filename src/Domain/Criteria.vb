@@ -15,11 +15,9 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <param name="conjunction">AND or OR before this condition; empty means AND.</param>
         Public Sub Add(ByVal field As String, ByVal comparison As String, ByVal value As String, ByVal conjunction As String)
-            If Not Operators.Contains(comparison.Trim().ToUpperInvariant()) Then
-                Throw New ArgumentException("Unknown operator: " & comparison)
-            End If
-            If conjunction.Trim().ToUpperInvariant() <> "OR" Then conjunction = "AND"
-            conditions.Add(New String() {field, comparison.Trim().ToUpperInvariant(), value, conjunction.Trim().ToUpperInvariant()})
+            comparison = comparison.Trim().ToUpperInvariant()
+            If Not Operators.Contains(comparison) Then Throw New ArgumentException("Unknown operator: " & comparison)
+            conditions.Add(New String() {field, comparison, value, If(conjunction.Trim().ToUpperInvariant() = "OR", "OR", "AND")})
         End Sub
 
         ''' <summary>The WHERE clause over the fields, empty when there is no condition; adds the values to the command as parameters.</summary>
