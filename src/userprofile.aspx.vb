@@ -261,8 +261,9 @@ Partial Public Class PP_UserProfile
             puDto.FamilyName = txtFamilyName.Value
             puDto.civilcardno = txtEmiratesID.Value
             puDto.Doctor = If(cmbFamilyDoctor.SelectedValue = "0", "", cmbFamilyDoctor.SelectedValue)
-            If txtmobile.Value.Trim = hidmobilenumber.Value.Trim Then
-                puDto.mobileverification = hidmobverified.Value
+            Dim saved As DataRow = (New PortalUserBLL()).UserDetails(puDto.PunCode).Rows(0)
+            If txtmobile.Value.Trim = saved("PUC_MOBILE").ToString.Trim Then
+                puDto.mobileverification = saved("PUC_MOBILENOVERIFIED").ToString
             Else
                 puDto.mobileverification = "N"
                 lblverified.Visible = False
@@ -329,6 +330,7 @@ Partial Public Class PP_UserProfile
             End Using
             Dim verificationcode As Integer = minm + CInt(BitConverter.ToUInt32(randomBytes, 0) Mod CUInt(maxm - minm))
             Session("OTPCode") = verificationcode
+            Session("OTPMobile") = txtmobile.Value.Trim
 
             Dim hospital As HospitalDto = New HospitalDto()
             Dim hoBll As HospitalBLL = New HospitalBLL()
@@ -368,6 +370,7 @@ Partial Public Class PP_UserProfile
             End Using
             Dim verificationcode As Integer = minm + CInt(BitConverter.ToUInt32(randomBytes, 0) Mod CUInt(maxm - minm))
             Session("OTPCode") = verificationcode
+            Session("OTPMobile") = txtmobile.Value.Trim
             Dim hospital As HospitalDto = New HospitalDto()
             Dim hoBll As HospitalBLL = New HospitalBLL()
             Dim hocriteria As New Criteria
@@ -415,7 +418,7 @@ Partial Public Class PP_UserProfile
                 txtCode.Focus()
                 Exit Sub
             End If
-            If Session("OTPCode").ToString.Trim() = txtCode.Value.Trim Then
+            If Session("OTPCode").ToString.Trim() = txtCode.Value.Trim AndAlso Convert.ToString(Session("OTPMobile")) = userBll.UserDetails(Convert.ToString(Session("PortalUserCode")).Trim()).Rows(0)("PUC_MOBILE").ToString.Trim Then
                 Dim result = userBll.UpdateMobileVerfication(Convert.ToString(Session("PortalUserCode")).Trim())
                 If result = True Then
                     divmsg.InnerText = "Mobile Number Verified Successfully"

@@ -34,6 +34,17 @@ Public Class ContactTests
     End Sub
 
     <Fact>
+    Public Sub AnUnchangedMobileKeepsTheSavedVerificationWhateverTheFormSays()
+        Dim user As String = NewUser()
+        Dim page As New PageClient(user)
+
+        page.Postback("updatecontact", "hidmobverified", "Y")
+
+        Assert.Equal("Data Updated Successfully", page.Text("divmessage"))
+        Assert.Equal("N", Field(user, "puc_mobilenoverified"))
+    End Sub
+
+    <Fact>
     Public Sub ChangePasswordRefusesEmptyAndMismatchedThenSaves()
         Dim user As String = NewUser()
         Dim page As New PageClient(user)

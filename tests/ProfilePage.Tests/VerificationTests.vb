@@ -44,6 +44,21 @@ Public Class VerificationTests
     End Sub
 
     <Fact>
+    Public Sub ACodeSentToAnUnsavedNumberDoesNotVerifyTheSavedOne()
+        Dim user As String = NewUser()
+        Dim page As New PageClient(user)
+
+        page.Postback("BtnVerify", "txtmobile", "06" & user)
+        Dim code As String = Regex.Match(File.ReadAllText(Run & "/sms.log"), "06" & user & "\t(\d{6}) is").Groups(1).Value
+        Assert.Matches("^\d{6}$", code)
+        page.Postback("btSave", "txtCode", code)
+
+        Assert.Equal("Please enter valid OTP", page.Text("divmsg"))
+        Assert.False(page.Shows("lblverified"))
+        Assert.Equal("N", Field(user, "puc_mobilenoverified"))
+    End Sub
+
+    <Fact>
     Public Sub ResendSendsANewCodeAndCloseHidesTheBox()
         Dim user As String = NewUser()
         Dim page As New PageClient(user)
