@@ -335,7 +335,6 @@ Partial Public Class PP_UserProfile
             Dim hospital As HospitalDto = New HospitalDto()
             Dim hoBll As HospitalBLL = New HospitalBLL()
             Dim hocriteria As New Criteria
-            Dim body As String = ""
             hospital = hoBll.Retrieve(hocriteria)(0)
             Dim bodyActivation As String = ""
             bodyActivation = genFun.ReadFile(Server.MapPath(".") + "\html\ActivationOTP.html")
@@ -374,7 +373,6 @@ Partial Public Class PP_UserProfile
             Dim hospital As HospitalDto = New HospitalDto()
             Dim hoBll As HospitalBLL = New HospitalBLL()
             Dim hocriteria As New Criteria
-            Dim body As String = ""
             hospital = hoBll.Retrieve(hocriteria)(0)
             Dim bodyActivation As String = ""
             bodyActivation = genFun.ReadFile(Server.MapPath(".") + "\html\ActivationOTP.html")
@@ -410,7 +408,6 @@ Partial Public Class PP_UserProfile
 
     Protected Sub btSave_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btSave.ServerClick
         Try
-            Dim userDto As New PortalUserDto()
             Dim userBll As PortalUserBLL = New PortalUserBLL()
             If Me.txtCode.Value.Trim = "" Then
                 divmsg.InnerText = "Please enter OTP"
@@ -585,7 +582,6 @@ Partial Public Class PP_UserProfile
     Protected Sub chkmsg_CheckedChanged(sender As Object, e As EventArgs) Handles chkmsg.CheckedChanged
         If chkmsg.Checked = True Then
             Dim msgFun As GenFunction = New GenFunction()
-            Dim tabinststruction As String = ""
             Dim hospitalMsg As String = (New PortalUserBLL()).GetInsurancemessage("PATIENT PORTAL INSURANCE MESSAGE")
             If Not IsNothing(hospitalMsg) AndAlso Not IsDBNull(hospitalMsg) Then
                 divinsmsg.InnerText = hospitalMsg
