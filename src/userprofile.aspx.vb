@@ -43,8 +43,7 @@ Partial Public Class PP_UserProfile
                 divinsurance.Visible = False
             End If
         Catch ex As Exception
-            Dim genGun As GenFunction = New GenFunction()
-            genGun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            genFun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
@@ -82,8 +81,7 @@ Partial Public Class PP_UserProfile
             cmbFamilyDoctor.Items.Insert(0, New ListItem("--Select Doctor--", 0))
             cmbFamilyDoctor.SelectedIndex = 0
         Catch ex As Exception
-            Dim genGun As GenFunction = New GenFunction()
-            genGun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            genFun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
@@ -169,8 +167,7 @@ Partial Public Class PP_UserProfile
                     cmbFamilyDoctor.SelectedIndex = 0
                 End If
                 If Not IsDBNull(dt.Rows(0)("PUD_REGDATE")) Then
-                    Dim fun As New GenFunction
-                    spnregdate.InnerText = fun.GetDateString(dt.Rows(0)("PUD_REGDATE"), "dd MMM yyyy")
+                    spnregdate.InnerText = genFun.GetDateString(dt.Rows(0)("PUD_REGDATE"), "dd MMM yyyy")
                 Else
                     spnregdate.InnerText = ""
                 End If
@@ -240,8 +237,7 @@ Partial Public Class PP_UserProfile
                 divnooffutapp.InnerText = ""
             End If
         Catch ex As Exception
-            Dim genGun As GenFunction = New GenFunction()
-            genGun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            genFun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
@@ -574,18 +570,16 @@ Partial Public Class PP_UserProfile
 
             End If
         Catch ex As Exception
-            Dim genGun As GenFunction = New GenFunction()
-            genGun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            genFun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
     Protected Sub chkmsg_CheckedChanged(sender As Object, e As EventArgs) Handles chkmsg.CheckedChanged
         If chkmsg.Checked = True Then
-            Dim msgFun As GenFunction = New GenFunction()
             Dim hospitalMsg As String = (New PortalUserBLL()).GetInsurancemessage("PATIENT PORTAL INSURANCE MESSAGE")
             If Not IsNothing(hospitalMsg) AndAlso Not IsDBNull(hospitalMsg) Then
                 divinsmsg.InnerText = hospitalMsg
-                msgFun.RunScript(Me, "ShowINSConfirmation();", False)
+                genFun.RunScript(Me, "ShowINSConfirmation();", False)
                 chkmsg.Checked = False
             End If
 
