@@ -265,8 +265,8 @@ Partial Public Class PP_UserProfile
                 lblverified.Visible = False
                 BtnVerify.Visible = True
             End If
-            Dim result As Object = (New PortalUserBLL()).Updatecontact(puDto)
-            If TypeOf result Is Boolean AndAlso CType(result, Boolean) Then
+            Dim result As Boolean = (New PortalUserBLL()).Updatecontact(puDto)
+            If result Then
                 Me.divmessage.InnerText = "Data Updated Successfully"
                 Session("PortalDispName") = txtdisplayName.Value
                 Me.genFun.RunScript(Me, "ShowMessage();", False)
@@ -284,8 +284,8 @@ Partial Public Class PP_UserProfile
                 puDto.PunCode = Convert.ToString(Session("PortalUserCode"))
                 puDto.PatientNo = hidptno.Value
                 puDto.Password = txtnewpassword.Value
-                Dim result As Object = (New PortalUserBLL()).UpdatePassword(puDto)
-                If TypeOf result Is Boolean AndAlso CType(result, Boolean) Then
+                Dim result As Boolean = (New PortalUserBLL()).UpdatePassword(puDto)
+                If result Then
                     Me.divmessage.InnerText = "Password Updated Successfully"
                     Me.genFun.RunScript(Me, "ShowMessage();", False)
                 End If
@@ -328,10 +328,9 @@ Partial Public Class PP_UserProfile
             Session("OTPCode") = verificationcode
             Session("OTPMobile") = txtmobile.Value.Trim
 
-            Dim hospital As HospitalDto = New HospitalDto()
             Dim hoBll As HospitalBLL = New HospitalBLL()
             Dim hocriteria As New Criteria
-            hospital = hoBll.Retrieve(hocriteria)(0)
+            Dim hospital As HospitalDto = hoBll.Retrieve(hocriteria)(0)
             Dim bodyActivation As String = ""
             bodyActivation = genFun.ReadFile(Server.MapPath(".") + "\html\ActivationOTP.html")
             bodyActivation = bodyActivation.Replace("[@UserName]", txtdisplayName.Value)
@@ -366,10 +365,9 @@ Partial Public Class PP_UserProfile
             Dim verificationcode As Integer = minm + CInt(BitConverter.ToUInt32(randomBytes, 0) Mod CUInt(maxm - minm))
             Session("OTPCode") = verificationcode
             Session("OTPMobile") = txtmobile.Value.Trim
-            Dim hospital As HospitalDto = New HospitalDto()
             Dim hoBll As HospitalBLL = New HospitalBLL()
             Dim hocriteria As New Criteria
-            hospital = hoBll.Retrieve(hocriteria)(0)
+            Dim hospital As HospitalDto = hoBll.Retrieve(hocriteria)(0)
             Dim bodyActivation As String = ""
             bodyActivation = genFun.ReadFile(Server.MapPath(".") + "\html\ActivationOTP.html")
             bodyActivation = bodyActivation.Replace("[@UserName]", txtdisplayName.Value)
